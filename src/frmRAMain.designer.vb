@@ -443,6 +443,7 @@ Partial Class frmRAMain
         Me.cd1.Location = New System.Drawing.Point(272, 16)
         Me.cd1.Name = "cd1"
         Me.cd1.OcxState = CType(resources.GetObject("cd1.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.cd1.CancelError = True
         Me.cd1.Size = New System.Drawing.Size(32, 32)
         Me.cd1.TabIndex = 20
         '
@@ -461,6 +462,7 @@ Partial Class frmRAMain
         Me.tlbMsgList.Dock = System.Windows.Forms.DockStyle.Top
         Me.tlbMsgList.Name = "tlbMsgList"
         Me.tlbMsgList.OcxState = CType(resources.GetObject("tlbMsgList.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.tlbMsgList.Items.AddRange(New System.Windows.Forms.ToolStripItem() {New System.Windows.Forms.ToolStripSeparator, New System.Windows.Forms.ToolStripButton("New"), New System.Windows.Forms.ToolStripButton("Open"), New System.Windows.Forms.ToolStripButton("Save"), New System.Windows.Forms.ToolStripSeparator, New System.Windows.Forms.ToolStripButton("Send List"), New System.Windows.Forms.ToolStripButton("Receive List")})
         Me.tlbMsgList.Size = New System.Drawing.Size(1016, 45)
         Me.tlbMsgList.TabIndex = 17
         '

@@ -67,8 +67,67 @@ Partial Friend Class frmRAMain
 		mnuFileNew_Click(eventSender, eventArgs)
 	End Sub
 	
+	Public Sub mnuFileNew_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+		Dim i As Byte
+		
+		' An open list is offered for saving first. Cancel keeps it and stops a pending receive.
+		If openFlag = True Then
+			Select Case MsgBox("Do you want to save the current message list?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "Road Alert Message Manager")
+				Case MsgBoxResult.Yes
+					mnuFileSave_Click(mnuFileSave, New System.EventArgs())
+				Case MsgBoxResult.Cancel
+					callDownload = False
+					Exit Sub
+			End Select
+		End If
+		
+		lstMessages.Items.Clear()
+		txtScroll.Text = ""
+		For i = 0 To 6
+			txtRoll(i).Text = ""
+		Next 
+		Me.Text = "Road Alert Message Manager"
+		openFlag = False
+		saveAsFlag = False
+		cd1.FileName = ""
+	End Sub
+	
 	Public Sub mnuFileOpen_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileOpen.Popup
 		mnuFileOpen_Click(eventSender, eventArgs)
+	End Sub
+	
+	Public Sub mnuFileOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+		Dim strItem As String
+		
+		cd1.DialogTitle = "Open Message List"
+		cd1.Filter = "Text Files(*.txt)|*.txt|All files(*.*)|*.*"
+		
+		fileName = cd1.FileName
+		cd1.FileName = ""
+		
+		On Error GoTo ErrHandler
+		cd1.ShowOpen()
+		
+		' The quoted items that SaveFile wrote end at the blank lines that begin PrintTitle's
+		' trailer.
+		lstMessages.Items.Clear()
+		FileOpen(8, cd1.FileName, OpenMode.Input)
+		Do Until EOF(8)
+			Input(8, strItem)
+			If Trim(strItem) = "" Then Exit Do
+			lstMessages.Items.Add(strItem)
+		Loop 
+		FileClose(8)
+		
+		Me.Text = cd1.FileTitle & " - Road Alert Message Manager"
+		saveAsFlag = True
+		openFlag = True
+		Exit Sub
+		
+' A cancelled dialog leaves the list and the file name as they were.
+ErrHandler: 
+		cd1.FileName = fileName
+		fileName = ""
 	End Sub
 	
 	Public Sub mnuFileSave_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileSave.Popup
@@ -202,6 +261,29 @@ Err_cmdAdd:
 		lstMessages.ClearSelected()
 	End Sub
 	
+	Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+		Dim i As Short
+		
+		If lstMessages.SelectedIndex = -1 Then
+			MsgBox("Please select from the list the message to be deleted!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Delete Error")
+			Exit Sub
+		End If
+		
+		Index = lstMessages.SelectedIndex
+		frmDelete.DefInstance.Show()
+		lstMessages.Items.RemoveAt(Index)
+		
+		' The "n." prefixes run 1 to Count again. (The removal has cleared the selection, and
+		' with it Index.)
+		For i = 0 To lstMessages.Items.Count - 1
+			Compatibility.VB6.SetItemString(lstMessages, i, i + 1 & Mid(Compatibility.VB6.GetItemString(lstMessages, i), InStr(Compatibility.VB6.GetItemString(lstMessages, i), ".")))
+		Next i
+		
+		frmLogin.DefInstance.DelayTimer(1)
+		frmDelete.DefInstance.Close()
+		Call ClearControls()
+	End Sub
+	
 	Public Sub cmdClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClear.Click
 		Call ClearControls()
 	End Sub
@@ -293,6 +375,12 @@ Err_cmdAdd:
 			Case 7
 				mnuComReceive_Click(mnuComReceive, New System.EventArgs())
 		End Select
+	End Sub
+	
+	Private Sub EnableControls()
+		' Scrolling Message and RA-20 are chosen at the start.
+		optMessage(0).Checked = True
+		optRA20.Checked = True
 	End Sub
 	
 	Private Sub ClearControls()
@@ -422,6 +510,15 @@ Err_cmdAdd:
 	''' <summary>
 	''' End stops the whole program, including any other open forms such as the transfer form.
 	''' </summary>
+	''' <summary>
+	''' File > New asks whether an open list is saved. After Cancel the list is still open and
+	''' the window stays.
+	''' </summary>
+	Private Sub frmRAMain_Closing(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
+		mnuFileNew_Click(mnuFileNew, New System.EventArgs())
+		eventArgs.Cancel = openFlag
+	End Sub
+	
 	Private Sub frmRAMain_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
         End
 	End Sub
@@ -430,12 +527,19 @@ Err_cmdAdd:
 		mnuComSend_Click(eventSender, eventArgs)
 	End Sub
 	
+	Public Sub mnuComSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+		callUpload = True
+		Me.Enabled = False
+		frmTransfer.DefInstance.Show()
+	End Sub
+	
 	Public Sub mnuComReceive_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuComReceive.Popup
 		mnuComReceive_Click(eventSender, eventArgs)
 	End Sub
 	
 	Public Sub mnuComReceive_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuComReceive.Click
         ' The current list is reset before a transfer is offered.
+        callDownload = True
         mnuFileNew_Click(mnuFileNew, New System.EventArgs())
         
         If callDownload = True Then

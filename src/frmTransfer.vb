@@ -54,7 +54,7 @@ Friend Class frmTransfer
 		Next iCounter
 		
 		' Find door icon and RAT graphics files
-		iconPath = VB6.GetPath & "\Graphics\"
+		iconPath = System.IO.Path.Combine(VB6.GetPath, "Graphics") & System.IO.Path.DirectorySeparatorChar
 		
 		' Determine whether user chose Send Message List or else Receive Message List
 		If frmRAMain.DefInstance.callUpload = TRUE_FLAG Then
@@ -997,6 +997,34 @@ errorHandler:
 
         ' Closing port
         MSComm.PortOpen = False
+
+    End Sub
+	
+	'=========================================================
+	'Function: frmTransfer - ComErrorHandler
+	'Purpose: A record was not acknowledged or a reply was bad
+	'=========================================================
+    Private Sub ComErrorHandler(ByRef errorCode As Short)
+
+        ' Change form title
+        Me.Text = "Communication Error"
+
+        ' Enable "Done" button, so that the window can be closed
+        cmdDone.Enabled = True
+        cmdDone.Focus()
+
+        ' Closes the animation clip
+        anmCopyMsg.AutoPlay = False
+        anmCopyMsg.Close()
+
+        lblProgressBar.ForeColor = System.Drawing.Color.Red
+        lblProgressBar.Text = "The transfer has failed!"
+
+        ' Close communication port
+        MSComm.PortOpen = False
+
+        lblPort.ForeColor = System.Drawing.Color.Red
+        lblPort.Text = "SERIAL PORT COM " & comPort & " CLOSED"
 
     End Sub
 	
