@@ -39,9 +39,10 @@ Namespace AxMSComctlLib
             MyBase.New(New ToolStripItem() {})
         End Sub
 
-        Protected Overrides Sub OnItemClicked(ByVal e As ToolStripItemClickedEventArgs)
-            MyBase.OnItemClicked(e)
-            RaiseEvent ButtonClick(Me, New IToolbarEvents_ButtonClickEvent(New MSComctlLib.Button With {.Index = Items.IndexOf(e.ClickedItem) + 1}))
+        ' Each button's Click (which PerformClick raises too) is the toolbar's ButtonClick.
+        Protected Overrides Sub OnItemAdded(ByVal e As ToolStripItemEventArgs)
+            MyBase.OnItemAdded(e)
+            AddHandler e.Item.Click, Sub(sender, args) RaiseEvent ButtonClick(Me, New IToolbarEvents_ButtonClickEvent(New MSComctlLib.Button With {.Index = Items.IndexOf(CType(sender, ToolStripItem)) + 1}))
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
