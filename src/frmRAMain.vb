@@ -508,9 +508,6 @@ Err_cmdAdd:
     End Sub
 	
 	''' <summary>
-	''' End stops the whole program, including any other open forms such as the transfer form.
-	''' </summary>
-	''' <summary>
 	''' File > New asks whether an open list is saved. After Cancel the list is still open and
 	''' the window stays.
 	''' </summary>
@@ -519,6 +516,9 @@ Err_cmdAdd:
 		eventArgs.Cancel = openFlag
 	End Sub
 	
+	''' <summary>
+	''' End stops the whole program, including any other open forms such as the transfer form.
+	''' </summary>
 	Private Sub frmRAMain_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
         End
 	End Sub

@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports Microsoft.VisualBasic.Compatibility
 
 Partial Friend Class frmUserSetup
 	Inherits System.Windows.Forms.Form
@@ -43,7 +42,7 @@ Partial Friend Class frmUserSetup
 		udtUserLogin.userPassword = frmLogin.DefInstance.ASClog(txtPassword.Text)
 		
 		' The new record goes after the last one
-		FileOpen(4, VB6.GetPath & "\UserLogin\PassLog.ral", OpenMode.Random, OpenAccess.Default, OpenShare.Default, Len(udtUserLogin))
+		FileOpen(4, Compatibility.VB6.GetPath & "\UserLogin\PassLog.ral", OpenMode.Random, OpenAccess.Default, OpenShare.Default, Len(udtUserLogin))
 		FilePut(4, udtUserLogin, LOF(4) \ Len(udtUserLogin) + 1)
 		FileClose(4)
 		

@@ -1,6 +1,5 @@
 ' Stand-in for the CommonDialog ActiveX control (AxMSComDlg.AxCommonDialog), which can't be had
 ' here: its Open and Save dialogs hand on to WinForms' OpenFileDialog and SaveFileDialog.
-Imports System.Windows.Forms
 
 Namespace AxMSComDlg
 

@@ -1,8 +1,6 @@
 ' Stand-ins for the Common Controls ActiveX library (AxMSComctlLib, MSComctlLib), which can't be had
 ' here: the toolbar hands on to a WinForms ToolStrip, the progress bar to a WinForms ProgressBar;
 ' the status bar and the image list are plain controls.
-Imports System.ComponentModel
-Imports System.Windows.Forms
 
 Namespace MSComctlLib
 

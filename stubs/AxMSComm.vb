@@ -8,7 +8,6 @@
 ' - a read ("B0") is answered with the record kept under its number, its "A0" turned into "B0";
 ' - a record whose checksum doesn't add up, or a read of a record never written, is answered "E0".
 ' The controller keeps one memory per COM port for the life of the program.
-Imports System.Collections.Generic
 
 Namespace AxMSCommLib
 

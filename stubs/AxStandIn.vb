@@ -1,8 +1,6 @@
 ' Base of the ActiveX control stand-ins in this folder: a plain WinForms control that takes what the
 ' upgraded designers set on an ActiveX host (the lost OcxState, which is Nothing, ContainingControl,
 ' BeginInit/EndInit).
-Imports System.ComponentModel
-Imports System.Windows.Forms
 
 Public Class AxStandIn
     Inherits Control

@@ -1,8 +1,5 @@
 ' Stand-in for the VB6 compatibility library (Microsoft.VisualBasic.Compatibility.VB6), which is not
 ' to be had here: only the members that prjRAchar calls.
-Imports System.Collections.Generic
-Imports System.ComponentModel
-Imports System.Windows.Forms
 
 Namespace Microsoft.VisualBasic.Compatibility.VB6
 
