@@ -29,6 +29,29 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub AddRefusesAn81stMessage_AndARollingAddWhileAScrollingEditIsPending()
+        Dim main As frmRAMain = MainWindow()
+        Dim boxes As List(Of String) = Run(
+            Sub()
+                For i As Integer = 1 To 81
+                    AddScrolling(main, "m" & i)
+                Next
+                main.lstMessages.SelectedIndex = 0
+                main.cmdEdit.PerformClick()
+                main.optMessage(1).Checked = True
+                main.cmdAdd.PerformClick()
+                Assert.False(main.lstMessages.Enabled)
+                main.optMessage(0).Checked = True
+                main.txtScroll.Text = "first"
+                main.cmdAdd.PerformClick()
+            End Sub)
+        Assert.Equal({"Full Memory: The controller can store maximum 80 messages!",
+                      "Invalid Operation: Please finish the Edit Message operation!"}, boxes)
+        Assert.Equal(80, main.lstMessages.Items.Count)
+        Assert.Equal({"1.FIRST", "80.M80"}, {Items(main).First(), Items(main).Last()})
+    End Sub
+
+    <Fact>
     Public Sub EditSplitsAMessageIntoTheBoxes_AddUpdatesItInPlace()
         Dim main As frmRAMain = MainWindow()
         Run(Sub()
