@@ -127,7 +127,7 @@ SysInfoErr:
 		'------------------------------------------------------------
 		' Open RegKey Under KeyRoot {HKEY_LOCAL_MACHINE...}
 		'------------------------------------------------------------
-		rc = RegOpenKeyEx(KeyRoot, KeyName, 0, KEY_ALL_ACCESS, hKey) ' Open Registry Key
+		rc = RegOpenKeyEx(KeyRoot, KeyName, 0, KEY_QUERY_VALUE, hKey) ' Open Registry Key
 		
 		If rc <> ERROR_SUCCESS Then GoTo GetKeyError ' Handle Error...
 		
@@ -160,7 +160,7 @@ SysInfoErr:
 				' DWORD bytes are stored low byte first, so reading from the last character builds
 				' the hex digits high byte first.
 				For i = Len(tmpVal) To 1 Step -1 ' Convert Each Bit
-					KeyVal = KeyVal & Hex(Asc(Mid(tmpVal, i, 1))) ' Build Value Char. By Char.
+					KeyVal = KeyVal & VB.Right("0" & Hex(Asc(Mid(tmpVal, i, 1))), 2) ' Build Value Char. By Char.
 				Next 
                 KeyVal = VB6.Format("&h" & KeyVal, "")
 		End Select

@@ -60,7 +60,7 @@ Partial Friend Class frmDelete
         Me.lblMsg.Cursor = System.Windows.Forms.Cursors.Default
         Me.lblMsg.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMsg.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblMsg.Location = New System.Drawing.Point(8, 64)
+        Me.lblMsg.Location = New System.Drawing.Point(64, 8)
         Me.lblMsg.Name = "lblMsg"
         Me.lblMsg.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lblMsg.Size = New System.Drawing.Size(129, 17)

@@ -173,6 +173,7 @@ Friend Class frmLogin
                     passFlag = True
 
                     LogUser = True
+                    FileClose(3)
                     Exit Function
 
                 End If
@@ -295,6 +296,8 @@ Friend Class frmLogin
 
         Do
             elapsed = CInt(Timer - start)
+            ' Timer starts again from 0 at midnight
+            If elapsed < 0 Then elapsed = elapsed + 86400
 
             System.Windows.Forms.Application.DoEvents()
         Loop While elapsed < timeUp 'CZ'ekaj da mine toliko sekund

@@ -630,7 +630,7 @@ Partial Class frmRAMain
         'mnuFileExit
         '
         Me.mnuFileExit.Index = 8
-        Me.mnuFileExit.Shortcut = System.Windows.Forms.Shortcut.CtrlX
+        Me.mnuFileExit.Shortcut = System.Windows.Forms.Shortcut.AltF4
         Me.mnuFileExit.Text = "E&xit"
         '
         'mnuCommunication

@@ -182,11 +182,16 @@ ErrHandler:
 		Exit Sub
 
 ' Restores the previous file name so a cancelled dialog leaves it unchanged. Resume Next continues
-' after ShowSave.
+' after ShowSave. Any other error (32755 is the cancel) came from writing the file: it is shown,
+' and the title and saveAsFlag stay as they were.
 ErrHandler: 
 		cd1.FileName = fileName
 		fileName = ""
 		ErrCode = cd1.CancelError
+		If Err.Number <> 32755 Then
+			MsgBox(Err.Description, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Save file")
+			Exit Sub
+		End If
 		Resume Next
 	End Sub
 	
@@ -398,6 +403,11 @@ Err_cmdAdd:
 		
 		lstMessages.SelectedIndex = -1
 		lstMessages.Enabled = True
+		' Any edit has ended, so neither message type stays read-only.
+		txtScroll.ReadOnly = False
+		For i = 0 To 6
+			txtRoll(i).ReadOnly = False
+		Next 
 	End Sub
 	
 	Private Sub AddOneLineMsg()
@@ -458,23 +468,25 @@ Err_cmdAdd:
 		Dim i As Short
 		
 		' File number 7 stays open until PrintTitle has written its trailer, so PrintTitle must
-		' run before FileClose.
+		' run before FileClose. It is closed even when writing fails.
 		FileOpen(7, cd1.FileName, OpenMode.Output)
-		
-		For i = 0 To lstMessages.Items.Count - 1
-			' WriteLine writes each item as a quoted string, including its "n." number prefix.
-			WriteLine(7, Compatibility.VB6.GetItemString(lstMessages, i))
-		Next i
-		
-		Call PrintTitle()
-		
-		FileClose(7)
+		Try
+			For i = 0 To lstMessages.Items.Count - 1
+				' WriteLine writes each item as a quoted string, including its "n." number prefix.
+				WriteLine(7, Compatibility.VB6.GetItemString(lstMessages, i))
+			Next i
+			
+			Call PrintTitle()
+		Finally
+			FileClose(7)
+		End Try
 	End Sub
 	
 	''' <summary>
 	''' Writes three blank lines and then three indented trailer lines after the messages. For
 	''' "C:\A\B\list.txt" with title "list.txt", strPath is "C:\A\B", and the lines are "A", "B" and
-	''' "list". The last trailer drops a four-character extension such as ".txt".
+	''' "list". For "C:\list.txt" in a drive root they are "", "C:" and "list". The last trailer drops
+	''' the file's extension, such as ".txt".
 	''' </summary>
 	Private Sub PrintTitle()
 		Dim i As Byte
@@ -484,10 +496,10 @@ Err_cmdAdd:
 		strPath = Microsoft.VisualBasic.Left(cd1.FileName, Len(cd1.FileName) - Len(cd1.FileTitle) - 1)
 		
 		strMidString = StrReverse(strPath)
-		intBackLashPos = InStr(strMidString, "\")
+		intBackLashPos = InStr(strMidString & "\", "\")
 		
-		strMidString = Microsoft.VisualBasic.Right(strMidString, Len(strMidString) - intBackLashPos)
-		intDotPos = InStr(strMidString, "\")
+		strMidString = Mid(strMidString, intBackLashPos + 1)
+		intDotPos = InStr(strMidString & "\", "\")
 		strTitle = StrReverse(strMidString)
 		
 		For i = 1 To 3
@@ -496,7 +508,7 @@ Err_cmdAdd:
 		
 		WriteLine(7, Space(40) & Microsoft.VisualBasic.Right(strTitle, intDotPos - 1))
 		WriteLine(7, Space(40) & Microsoft.VisualBasic.Right(strPath, intBackLashPos - 1))
-		WriteLine(7, Space(40) & Microsoft.VisualBasic.Left(cd1.FileTitle, Len(cd1.FileTitle) - 4))
+		WriteLine(7, Space(40) & System.IO.Path.GetFileNameWithoutExtension(cd1.FileTitle))
 	End Sub
 	
 	Public Sub mnuFileExit_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileExit.Popup

@@ -81,6 +81,8 @@ Friend Class frmTransfer
 
         ' Set communication properties and open serial port
         OpenTransmision(comPort)
+        ' A port that did not open was handed to TryNextAvailablePort, which has ended the transfer.
+        If MSComm.PortOpen = False Then Exit Sub
 
         ' Send database header
         If dbHeader() = False Then GoTo errorHandler
@@ -127,7 +129,8 @@ Friend Class frmTransfer
 
         ' Send appropriate error message
 errorHandler: 
-		Call ComErrorHandler(errorCode)
+		' A closed port means the transfer went on, and ended, on the next port.
+		If MSComm.PortOpen = True Then Call ComErrorHandler(errorCode)
 		
 	End Sub
 	
@@ -147,6 +150,8 @@ errorHandler:
 
         ' Set communication properties and open serial port
         OpenTransmision(comPort)
+        ' A port that did not open was handed to TryNextAvailablePort, which has ended the transfer.
+        If MSComm.PortOpen = False Then Exit Sub
 
         ' Delay transmision process
         frmLogin.DefInstance.DelayTimer(1)
@@ -194,7 +199,8 @@ errorHandler:
 
         ' Send appropriate error message
 errorHandler: 
-        Call ComErrorHandler(errorCode)
+        ' A closed port means the transfer went on, and ended, on the next port.
+        If MSComm.PortOpen = True Then Call ComErrorHandler(errorCode)
 
     End Sub
 	
@@ -483,6 +489,8 @@ errorHandler:
             msgLine = Mid(msgToSend, 1, findComma - 1)
         Else
             msgLine = msgToSend
+            ' This is the last part, so no text is left for the lines after it.
+            msgToSend = ""
         End If
 
         If Len(msgLine) <> 0 Then
@@ -526,11 +534,12 @@ errorHandler:
         status = Mid(MSComm.Input, 8, 2)
         ' Characters 8-9 of the reply hold its command code, the same position as the command byte
         ' in the sent record. An empty reply closes this port and restarts the operation on the
-        ' next available one.
+        ' next available one, and this record is not sent again.
         Select Case status
             Case ""
                 MSComm.PortOpen = False
                 TryNextAvailablePort(comPort)
+                Exit Function
         End Select
 
         ' Lazo de espera mientras la respuesta no sea el código de OK
@@ -594,9 +603,10 @@ errorHandler:
 		If Datos = "" Then
 			MSComm.PortOpen = False
 			TryNextAvailablePort(comPort)
-			
+			Exit Function
 		End If
 		
+CheckReply:
 		' This drops the last received character, the carriage return. The checksum then covers
 		' everything between the ':' and the final two characters, which are the received
 		' checksum.
@@ -626,12 +636,12 @@ errorHandler:
 				End If
 				
 			Else
-				' Up to three more status requests are made, and each reply is tested only for the
-				' "B0" code.
+				' Up to three more status requests are made. A reply with the "B0" code is then
+				' checked from the start, as the first one was.
 				Do While i <= 2
 					If Mid(Datos, 8, 2) = "B0" Then 'Se acepta el mensaje
 						rtnValue = True
-						Exit Do
+						GoTo CheckReply
 					Else
 						' Volvemos a interrogar al LED
 						' Envia el comando de revisar ESTATUS
@@ -677,6 +687,9 @@ errorHandler:
         ' DownMsg sizes arrMsg to numMsgs + 1. Slot 0 is unused and messages fill 1 to UBound.
         Dim byteMsgNumber As Byte
 
+        ' With no message to read, the read has succeeded.
+        rtnValue = True
+
         ' Read messages
         For byteMsgNumber = 1 To UBound(arrMsg)
 
@@ -701,6 +714,7 @@ errorHandler:
             ' Receive data and store it in array
             inputStr = CStr(MSComm.Input)
 
+CheckReply:
             ' Validate input is not empty
             If inputStr = "" Then
                 MsgBox("No data received. Please check connection.", 16 + 0, "Connection Error")
@@ -747,12 +761,13 @@ errorHandler:
                         Exit For
                     End If
                 Else
-                    ' Up to three re-requests are made, each tested only for the "B0" code.
+                    ' Up to three re-requests are made. A reply with the "B0" code is then checked
+                    ' from the start, as the first one was, and stored.
                     Do While i <= 2
                         If Mid(inputStr, 8, 2) = "B0" Then
                             ' Continue the transmision
                             rtnValue = True
-                            Exit For
+                            GoTo CheckReply
                         Else
                             ' Interrogate again the controller
                             MSComm.Output = readMessage
@@ -766,10 +781,15 @@ errorHandler:
                             If i = 3 Then
                                 MsgBox("Comunication Error " & Mid(inputStr, 8, 2), 16 + 0, "Communication Error")
                                 rtnValue = False
+                                Exit For
                             End If
                         End If
                     Loop
                 End If
+            Else
+                ' A corrupted reply ends the read as failed.
+                rtnValue = False
+                Exit For
             End If
 
         Next byteMsgNumber

@@ -1,5 +1,6 @@
 ' Stand-in for the MSComm serial port ActiveX control (AxMSCommLib.AxMSComm) and for the sign's
-' controller at the far end of the line, neither of which can be had here. Every COM port opens.
+' controller at the far end of the line, neither of which can be had here. Every COM port opens;
+' port number 0 is refused, as the control refused it.
 ' Each record written to Output is ':' + hex byte pairs + a checksum (the bytes and the checksum add
 ' up to 0 modulo 256) + CR; Input gives the controller's reply once. Characters 8-9 hold the code
 ' and 4-5 the record's number:
@@ -17,7 +18,17 @@ Namespace AxMSCommLib
         Private Shared ReadOnly memories As New Dictionary(Of Short, Dictionary(Of String, String))
         Private reply As String = ""
 
+        Private port As Short
+
         Public Property CommPort As Short
+            Get
+                Return port
+            End Get
+            Set(ByVal value As Short)
+                If value < 1 Then Err.Raise(8002, , "Invalid port number")
+                port = value
+            End Set
+        End Property
 
         Public Property Settings As String
 

@@ -54,7 +54,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub EditSplitsAMessageIntoTheBoxes_AddUpdatesItInPlace()
         Dim main As frmRAMain = MainWindow()
-        Run(Sub()
+        Dim boxes As List(Of String) = Run(
+            Sub()
                 AddScrolling(main, "first")
                 AddRolling(main, "ab", "", "cd", "", "", "", "ef")
                 main.lstMessages.SelectedIndex = 0
@@ -68,13 +69,22 @@ Public Class MainWindowTests
                 Assert.Equal({"AB", "", "CD", "", "", "", "EF"}, Enumerable.Range(0, 7).Select(Function(i) main.txtRoll(CShort(i)).Text))
                 main.txtRoll(1).Text = "xy"
                 main.cmdAdd.PerformClick()
+
+                ' An edit emptied and added ends without keeping the other type's boxes read-only
+                main.lstMessages.SelectedIndex = 0
+                main.cmdEdit.PerformClick()
+                main.txtScroll.Text = ""
+                main.cmdAdd.PerformClick()
+                AddRolling(main, "detour")
             End Sub)
-        Assert.Equal({"1.SECOND", "2.AB;XY;CD;;;;EF"}, Items(main))
+        Assert.Equal({"1.SECOND", "2.AB;XY;CD;;;;EF", "3.DETOUR;;;;;;"}, Items(main))
+        Assert.Equal({"Add Message Error: No text has been entered!"}, boxes)
     End Sub
 
     <Fact>
     Public Sub DeleteRemovesTheSelectedMessageAndNumbersTheRestAgain()
         Dim main As frmRAMain = MainWindow()
+        Dim deleting As frmDelete = Nothing
         Dim boxes As List(Of String) = Run(
             Sub()
                 AddScrolling(main, "a")
@@ -82,9 +92,12 @@ Public Class MainWindowTests
                 AddScrolling(main, "c")
                 main.cmdDelete.PerformClick()
                 main.lstMessages.SelectedIndex = 1
+                deleting = frmDelete.DefInstance
                 main.cmdDelete.PerformClick()
             End Sub)
         Assert.Equal({"1.A", "2.C"}, Items(main))
+        Assert.Equal("Message No.2", deleting.lblMsg.Text)
+        Assert.True(deleting.ClientRectangle.Contains(deleting.lblMsg.Bounds))
         Assert.Equal({"Delete Error: Please select from the list the message to be deleted!"}, boxes)
     End Sub
 
@@ -168,13 +181,38 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SaveAsThatCannotWriteIsNoSuccess_AFirstLevelFolderGetsItsTrailer()
+        Dim list As String = "/tmp/prjRAchar-roads.list"
+        File.Delete(list)
+        Dim main As frmRAMain = MainWindow()
+
+        Dim boxes As List(Of String)
+        Using locked As New FileStream(list, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+            boxes = Run(Sub()
+                            AddScrolling(main, "road works ahead")
+                            main.mnuFileSaveAs.PerformClick()
+                        End Sub, list, DialogResult.OK)
+        End Using
+        Assert.Equal("Road Alert Message Manager", main.Text)
+        Assert.StartsWith("Save file: ", boxes.Last())
+        Run(Sub() main.mnuFileSaveAs.PerformClick(), list, DialogResult.OK)
+
+        Assert.Equal("prjRAchar-roads.list - Road Alert Message Manager", main.Text)
+        Assert.Equal({"""1.ROAD WORKS AHEAD""", """ """, """ """, """ """,
+                      """" & Space(40) & """", """" & Space(40) & "tmp""", """" & Space(40) & "prjRAchar-roads"""}, File.ReadAllLines(list))
+    End Sub
+
+    <Fact>
     Public Sub ClosingAsksToSaveAnOpenList_CancelKeepsTheWindow()
         Dim main As frmRAMain = MainWindow()
         Dim boxes As List(Of String) = Run(
             Sub()
                 AddScrolling(main, "keep")
+                ' The cut key in a text box is no menu shortcut
+                main.txtScroll.Text = "cut"
+                CallPrivate(main.txtScroll, "ProcessCmdKey", System.Windows.Forms.Message.Create(main.txtScroll.Handle, &H100, New IntPtr(System.Windows.Forms.Keys.X), IntPtr.Zero), System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X)
                 main.mnuFileExit.PerformClick()
-            End Sub, DialogResult.Cancel)
+            End Sub, DialogResult.Cancel, DialogResult.Cancel)
         Assert.Single(boxes)
         Assert.False(main.IsDisposed)
         Assert.Equal({"1.KEEP"}, Items(main))

@@ -12,6 +12,14 @@ Public Class TransferTests
                 Assert.Equal("Communication Error", frmTransfer.DefInstance.Text)
                 frmTransfer.DefInstance.cmdDone.PerformClick()
                 Assert.True(main.Enabled)
+
+                ' With no port, Send stops where it found none
+                Dim found As Boolean() = CType(main.arrComPortStatus.Clone(), Boolean())
+                Array.Clear(main.arrComPortStatus, 0, 4)
+                main.mnuComSend.PerformClick()
+                Assert.Equal("There is no connection between controller and LED sign!", frmTransfer.DefInstance.lblPort.Text)
+                frmTransfer.DefInstance.cmdDone.PerformClick()
+                main.arrComPortStatus = found
             End Sub)
 
         Dim boxes As List(Of String) = Run(
@@ -50,11 +58,14 @@ Public Class TransferTests
                 Dim transfer As frmTransfer = frmTransfer.DefInstance
                 Dim oneLine As Object() = {"ROAD", Nothing, Nothing}
                 Dim rolling As Object() = {"A;;B;;;;", Nothing, Nothing}
+                Dim twoParts As Object() = {"A;B", Nothing, Nothing}
                 CallPrivate(transfer, "ConvertString", oneLine)
                 CallPrivate(transfer, "ConvertString", rolling)
+                CallPrivate(transfer, "ConvertString", twoParts)
 
                 Assert.Equal({"524F4144" & Replicate("20", 108), "0", "04"}, oneLine)
                 Assert.Equal({"41" & Replicate("20", 31) & "42" & Replicate("20", 79), "3", "70"}, rolling)
+                Assert.Equal({"41" & Replicate("20", 15) & "42" & Replicate("20", 95), "2", "70"}, twoParts)
             End Sub)
     End Sub
 

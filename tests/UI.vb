@@ -54,13 +54,14 @@ Friend Module UI
     End Function
 
     Private Sub Answer(ByVal pending As Queue(Of Object), ByVal boxes As List(Of String))
-        For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
-            If Not box.Modal Then Continue For
+        ' The topmost box alone: a file dialog's overwrite prompt shows over the dialog
+        For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).Reverse().Take(1).ToList()
             Dim answer As Object = If(pending.Count > 0, pending.Dequeue(), System.Windows.Forms.DialogResult.OK)
             If TypeOf answer Is String Then
-                ' Mono's file dialog: its file name box and its Open or Save button
+                ' Mono's file dialog: its file name box and its Open or Save button, clicked after this
+                ' tick so that the timer can answer a prompt that the click shows
                 box.Controls.OfType(Of System.Windows.Forms.ComboBox)().First(Function(c) c.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(System.Windows.Forms.ComboBox)).Text = CStr(answer)
-                box.Controls.OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                box.BeginInvoke(New Action(AddressOf box.Controls.OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick))
             Else
                 Dim text As Object = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(box)
                 boxes.Add(box.Text & ": " & CStr(text))
