@@ -631,7 +631,7 @@ CheckReply:
 					arrStatus(0) = Mid(Datos, 10, 2)
 					arrStatus(0) = convHexDec(arrStatus(0))
 				Else
-					MsgBox("Bad Message Signature!", 16 + 0, "Transmision Error")
+					MsgBox("Bad Message Signature!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Transmision Error")
 					rtnValue = False
 				End If
 				
@@ -658,7 +658,7 @@ CheckReply:
 						
 						' Cuando llegue a tres, sólo manda un mensaje de advertencia
 						If i = 3 Then
-							MsgBox("Communication Error " & Mid(Datos, 8, 2), 16 + 0, "Communication Error")
+							MsgBox("Communication Error " & Mid(Datos, 8, 2), MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Communication Error")
 							rtnValue = False
 						End If
 					End If
@@ -717,7 +717,7 @@ CheckReply:
 CheckReply:
             ' Validate input is not empty
             If inputStr = "" Then
-                MsgBox("No data received. Please check connection.", 16 + 0, "Connection Error")
+                MsgBox("No data received. Please check connection.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Connection Error")
                 rtnValue = False
                 Exit For
             End If
@@ -751,12 +751,12 @@ CheckReply:
                             ' them directly.
                             intStatus(byteMsgNumber) = CByte(Mid(inputStr, 16, 2))
                         Else
-                            MsgBox("Bad Message Signature!", 16 + 0, "Transmision Error")
+                            MsgBox("Bad Message Signature!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Transmision Error")
                             rtnValue = False
                             Exit For
                         End If
                     Else
-                        MsgBox("Returned Message Number doesn't match!", 16 + 0, "Transmision Error")
+                        MsgBox("Returned Message Number doesn't match!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Transmision Error")
                         rtnValue = False
                         Exit For
                     End If
@@ -779,7 +779,7 @@ CheckReply:
 
                             i = i + 1
                             If i = 3 Then
-                                MsgBox("Comunication Error " & Mid(inputStr, 8, 2), 16 + 0, "Communication Error")
+                                MsgBox("Comunication Error " & Mid(inputStr, 8, 2), MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Communication Error")
                                 rtnValue = False
                                 Exit For
                             End If
@@ -920,7 +920,7 @@ CheckReply:
 		anmCopyMsg.Close()
 		
 		'Receives status information from form
-        lblProgressBar.ForeColor = System.Drawing.Color.FromArgb(0, 128, 0)
+        lblProgressBar.ForeColor = System.Drawing.Color.Green
 		
 		'Closing port
         lblPort.ForeColor = System.Drawing.Color.Blue
@@ -1095,7 +1095,7 @@ CheckReply:
     Private Sub SetProgressBar(ByVal min As Object, ByVal max As Object)
 
         'Blank progress bar
-        pbarCom.Min = 0
+        pbarCom.Min = min
 
         'Set maximum value gauge
         pbarCom.Max = max
