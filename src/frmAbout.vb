@@ -83,7 +83,6 @@ Partial Friend Class frmAbout
 	Sub StartSysInfo()
 		On Error GoTo SysInfoErr
 		
-		Dim rc As Double
 		Dim SysInfoPath As String
 		
 		' Try To Get System Info Program Path\Name From Registry...

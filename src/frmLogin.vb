@@ -14,7 +14,6 @@ Friend Class frmLogin
 	Const pass As String = "1111"
 
 	Private logCount As Byte
-	Private choice As Short
 	Private userFlag As Boolean
 	Private passFlag As Boolean
 

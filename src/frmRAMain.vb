@@ -439,9 +439,6 @@ Err_cmdAdd:
 	End Sub
 	
 	Private Sub AddMultiLineMsg()
-		Dim Msg As String
-		Dim strMessage() As String
-		
 		If txtRoll(0).Text = "" And txtRoll(1).Text = "" And txtRoll(2).Text = "" And txtRoll(3).Text = "" And txtRoll(4).Text = "" And txtRoll(5).Text = "" And txtRoll(6).Text = "" Then
 			MsgBox("No text has been entered!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Add Message Error")
 			txtRoll(0).Focus()
@@ -490,7 +487,8 @@ Err_cmdAdd:
 	''' </summary>
 	Private Sub PrintTitle()
 		Dim i As Byte
-		Dim strPath, intBackLashPos, strTitle, intDotPos As String
+		Dim strPath, strTitle As String
+		Dim intBackLashPos, intDotPos As Integer
 		Dim strMidString As String
 		
 		strPath = Microsoft.VisualBasic.Left(cd1.FileName, Len(cd1.FileName) - Len(cd1.FileTitle) - 1)

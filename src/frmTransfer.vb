@@ -169,7 +169,7 @@ errorHandler:
         PlayFileCopy()
 
         ' Convert # of messages received to an integer
-        numMsgs = Int(CByte(statusArr(0)))
+        numMsgs = CByte(statusArr(0))
 
         'Set the progress bar settings
 		SetProgressBar(0, numMsgs)
@@ -248,7 +248,7 @@ errorHandler:
             lblPort.Text = "OPENING SERIAL PORT COM " & comPort & "... "
 
             'Set communication properties
-            MSComm.CommPort = CShort(comPort)
+            MSComm.CommPort = comPort
             ' 9600 baud, no parity, 8 data bits, 1 stop bit.
             MSComm.Settings = "9600, N, 8, 1"
 
@@ -277,7 +277,6 @@ errorHandler:
 		Dim i As Byte
 		Dim msgLen As String
         Dim numMessages As String
-		Dim rtnValue As Boolean
 		
         numMessages = strHexFormat(CShort(frmRAMain.DefInstance.lstMessages.Items.Count))
 
@@ -299,11 +298,8 @@ errorHandler:
         ' Store opcode and checksum in variable
         msgLen = ":" & msgLen & CalcChecksum(msgLen)
 
-        ' Return the response form SendMessage function
-        rtnValue = SendMessage(msgLen)
-
-        ' Return value
-        dbHeader = rtnValue
+        ' Return the response from SendMessage function
+        dbHeader = SendMessage(msgLen)
 		
 	End Function
 	
@@ -320,7 +316,6 @@ errorHandler:
         Dim byteStatus As String
         Dim strMsgLine As String
         Dim strMessage As String
-        Dim rtnValue As Boolean
 
         ' Get message as displayed in receiving listbox
         strMessage = VB6.GetItemString(frmRAMain.DefInstance.lstMessages, Index - 1)
@@ -377,11 +372,8 @@ errorHandler:
         'Add start mark, checksum and end mark
         strMsgLine = ":" & strMsgLine & CalcChecksum(strMsgLine)
 
-        ' Return the response form SendMessage function
-        rtnValue = SendMessage(strMsgLine)
-
-        ' Return value
-        msgHeader = rtnValue
+        ' Return the response from SendMessage function
+        msgHeader = SendMessage(strMsgLine)
 
     End Function
 
@@ -411,7 +403,6 @@ errorHandler:
     Private Sub ConvertString(ByRef msgToSend As String, ByRef msgStatus As String, ByRef msgLen As String)
 
         Dim i As Byte
-        Dim strLen As String
         Dim strMessage As String
         Dim sendString As String
         ' Seven lines of 16 characters fill MAX_MSG_LENGTH exactly (7 × 16 = 112).
@@ -463,8 +454,7 @@ errorHandler:
         For i = 1 To Len(sendString)
             ' Each character becomes its code in hex. The byte-pair parsing downstream assumes
             ' each code gives exactly two digits, &H10 to &HFF.
-            strLen = Hex(Asc(Mid(sendString, i, 1)))
-            msgToSend = msgToSend & strLen
+            msgToSend = msgToSend & Hex(Asc(Mid(sendString, i, 1)))
         Next 'End mesaage lines conversion
 
         'End convert string 'to hex' sub-procedure
@@ -888,9 +878,9 @@ CheckReply:
 			CheckSum = VB.Right(CheckSum, 2)
 		End If
 		
-		' "&H" & 100 is "&H100", which is 256. The result is the two's-complement byte, so adding
-		' it to the byte sum gives 0 modulo 256. For example, a sum of C1 gives 3F.
-		CheckSum = Hex(Val("&H" & 100) - Val("&H" & (CheckSum)))
+		' The result is the two's-complement byte, so adding it to the byte sum gives 0 modulo 256.
+		' For example, a sum of C1 gives 3F.
+		CheckSum = Hex(&H100 - Val("&H" & CheckSum))
 		
 		' A zero sum gives 256 - 0 = "100", which must be sent as the single byte "00".
 		If CheckSum = "100" Then
@@ -964,7 +954,7 @@ CheckReply:
 		valDecimo = HexDec(VB.Right(numHex, 1))
 		' This follows the same rule as convHexDec but returns the character. For example, "56"
 		' gives Chr(86).
-		convAscChar = CStr(Chr(CByte(VB.Left(numHex, 1)) * 16 + CByte(valDecimo)))
+		convAscChar = Chr(CByte(VB.Left(numHex, 1)) * 16 + CByte(valDecimo))
 		
 	End Function
 	
@@ -1065,7 +1055,7 @@ CheckReply:
 			If frmRAMain.DefInstance.arrComPortStatus(iCounter) = True Then
 				
 				' Rebind string variable
-				comPort = CByte(iCounter + 1)
+				comPort = iCounter + 1
 				
 				' Call this routine if it is the action being performed
                 If frmRAMain.DefInstance.callDownload = TRUE_FLAG Then
