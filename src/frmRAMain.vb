@@ -229,7 +229,7 @@ Err_cmdAdd:
 	
 	Private Sub cmdEdit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdEdit.Click
 		Dim strRoll As String
-		Dim ColonPos, i As Short
+		Dim dotPos, i As Short
 		
 		If lstMessages.SelectedIndex = -1 Then
 			MsgBox("Please select from the list the message to be edited!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Edit Error")
@@ -239,18 +239,18 @@ Err_cmdAdd:
 		lstMessages.Enabled = False
 		Index = lstMessages.SelectedIndex
 		
-		' ColonPos is the position of the "." ending the number prefix. Everything after it is the
+		' dotPos is the position of the "." ending the number prefix. Everything after it is the
 		' message text.
-		ColonPos = InStr(Compatibility.VB6.GetItemString(lstMessages, Index), ".")
+		dotPos = InStr(Compatibility.VB6.GetItemString(lstMessages, Index), ".")
 		If optMessage.Item(0).Checked = True Then
-			txtScroll.Text = Microsoft.VisualBasic.Right(Compatibility.VB6.GetItemString(lstMessages, Index), Len(Compatibility.VB6.GetItemString(lstMessages, Index)) - ColonPos)
+			txtScroll.Text = Microsoft.VisualBasic.Right(Compatibility.VB6.GetItemString(lstMessages, Index), Len(Compatibility.VB6.GetItemString(lstMessages, Index)) - dotPos)
 			For i = 0 To 6
 				txtRoll(i).ReadOnly = True
 				
 			Next i
 			Call SelectScrollText()
 		ElseIf optMessage.Item(1).Checked = True Then 
-			strRoll = Microsoft.VisualBasic.Right(Compatibility.VB6.GetItemString(lstMessages, Index), Len(Compatibility.VB6.GetItemString(lstMessages, Index)) - ColonPos)
+			strRoll = Microsoft.VisualBasic.Right(Compatibility.VB6.GetItemString(lstMessages, Index), Len(Compatibility.VB6.GetItemString(lstMessages, Index)) - dotPos)
 			' Each call puts the text before the next ";" into box i and returns the remainder.
 			' For "AB;;CD", box 0 gets "AB" and ";CD" is returned. Box 6 receives what is left
 			' after six splits.
@@ -488,7 +488,7 @@ Err_cmdAdd:
 	Private Sub PrintTitle()
 		Dim i As Byte
 		Dim strPath, strTitle As String
-		Dim intBackLashPos, intDotPos As Integer
+		Dim intBackLashPos, intParentBackLashPos As Integer
 		Dim strMidString As String
 		
 		strPath = Microsoft.VisualBasic.Left(cd1.FileName, Len(cd1.FileName) - Len(cd1.FileTitle) - 1)
@@ -497,14 +497,14 @@ Err_cmdAdd:
 		intBackLashPos = InStr(strMidString & "\", "\")
 		
 		strMidString = Mid(strMidString, intBackLashPos + 1)
-		intDotPos = InStr(strMidString & "\", "\")
+		intParentBackLashPos = InStr(strMidString & "\", "\")
 		strTitle = StrReverse(strMidString)
 		
 		For i = 1 To 3
 			WriteLine(7, " ")
 		Next 
 		
-		WriteLine(7, Space(40) & Microsoft.VisualBasic.Right(strTitle, intDotPos - 1))
+		WriteLine(7, Space(40) & Microsoft.VisualBasic.Right(strTitle, intParentBackLashPos - 1))
 		WriteLine(7, Space(40) & Microsoft.VisualBasic.Right(strPath, intBackLashPos - 1))
 		WriteLine(7, Space(40) & System.IO.Path.GetFileNameWithoutExtension(cd1.FileTitle))
 	End Sub

@@ -53,7 +53,7 @@ Friend Class frmTransfer
 			End If
 		Next iCounter
 		
-		' Find door icon and RAT graphics files
+		' Find computer icon and RAT graphics files
 		iconPath = System.IO.Path.Combine(VB6.GetPath, "Graphics") & System.IO.Path.DirectorySeparatorChar
 		
 		' Determine whether user chose Send Message List or else Receive Message List
@@ -275,31 +275,31 @@ errorHandler:
 	Public Function dbHeader() As Boolean
 		
 		Dim i As Byte
-		Dim msgLen As String
+		Dim strMsgLine As String
         Dim numMessages As String
 		
         numMessages = strHexFormat(CShort(frmRAMain.DefInstance.lstMessages.Items.Count))
 
         ' Construct message (6 empty lines)
-        msgLen = MAX_MSG_BYTE_LENGTH & "0000A0" & numMessages & "000000"
+        strMsgLine = MAX_MSG_BYTE_LENGTH & "0000A0" & numMessages & "000000"
 
         ' The 5 lines are empty
         For i = 1 To 11
-            msgLen = msgLen & "20"
+            strMsgLine = strMsgLine & "20"
         Next i
 
         ' The last line has the message "V"
-        msgLen = msgLen & "56"
+        strMsgLine = strMsgLine & "56"
 
         For i = 1 To MAX_MSG_LENGTH
-            msgLen = msgLen & "20"
+            strMsgLine = strMsgLine & "20"
         Next i
 
         ' Store opcode and checksum in variable
-        msgLen = ":" & msgLen & CalcChecksum(msgLen)
+        strMsgLine = ":" & strMsgLine & CalcChecksum(strMsgLine)
 
         ' Return the response from SendMessage function
-        dbHeader = SendMessage(msgLen)
+        dbHeader = SendMessage(strMsgLine)
 		
 	End Function
 	
@@ -396,7 +396,7 @@ errorHandler:
 
     ' =========================================================
     ' Function: frmTransfer - ConvertString
-    ' Purpose: Remove commas from message, format message to
+    ' Purpose: Remove semicolons from message, format message to
     '          send from characters to ASCII format and get
     '          length of message.
     ' =========================================================
@@ -462,21 +462,21 @@ errorHandler:
 
     '========================================================================
     'Function: frmTransfer - MultiLineMsg
-    'Purpose: Returns messages with no comma ans stores individual message
+    'Purpose: Returns messages with no semicolon and stores individual message
     '         lines in separate variables.
     '========================================================================
     Private Function MultiLineMsg(ByRef msgToSend As String, ByRef status As Short, ByRef Index As Short) As String
 
         Dim msgLine As String
         Dim msg As String
-        Dim findComma As Byte
+        Dim semiColonPos As Byte
 
-        'Display message until first comma
-        findComma = InStr(msgToSend, ";")
+        'Display message until first semicolon
+        semiColonPos = InStr(msgToSend, ";")
 
         'Stores the first message line to send
-        If findComma <> 0 Then
-            msgLine = Mid(msgToSend, 1, findComma - 1)
+        If semiColonPos <> 0 Then
+            msgLine = Mid(msgToSend, 1, semiColonPos - 1)
         Else
             msgLine = msgToSend
             ' This is the last part, so no text is left for the lines after it.
@@ -496,7 +496,7 @@ errorHandler:
         Mid(msg, 1) = msgLine
 
         'Erase converted message line from the global variable
-        msgToSend = VB.Right(msgToSend, Len(msgToSend) - findComma)
+        msgToSend = VB.Right(msgToSend, Len(msgToSend) - semiColonPos)
 
         'Return converted message line to sending function
         MultiLineMsg = msg
