@@ -47,7 +47,7 @@ Public Class TransferTests
         Run(Sub()
                 Dim transfer As frmTransfer = frmTransfer.DefInstance
                 Assert.Equal("3F", CallPrivate(transfer, "CalcChecksum", "010000B010"))
-                Assert.Equal("05", CallPrivate(transfer, "CalcChecksum", "F0"& "0B"))
+                Assert.Equal("05", CallPrivate(transfer, "CalcChecksum", "F00B"))
                 Assert.Equal("00", CallPrivate(transfer, "CalcChecksum", "FF01"))
             End Sub)
     End Sub
